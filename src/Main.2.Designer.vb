@@ -1,0 +1,66 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StartBtn As Button
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents ConfigurationMenuItem As ToolStripMenuItem
+    Friend WithEvents StopBtn As Button
+    Friend WithEvents PauseBtn As Button
+    Friend WithEvents ResumeBtn As Button
+    Friend WithEvents ProfileStatusTxBx As TextBox
+    Friend WithEvents StatusLbl As Label
+    Friend WithEvents Zone2Lbl As Label
+    Friend WithEvents PV2TxBx As TextBox
+    Friend WithEvents Zone1Lbl As Label
+    Friend WithEvents PV1TxBx As TextBox
+    Friend WithEvents StepNumTxBx As TextBox
+    Friend WithEvents StepNumLbl As Label
+    Friend WithEvents StepTypeLbl As Label
+    Friend WithEvents StepTypeTxBx As TextBox
+    Friend WithEvents ActiveLbl As Label
+    Friend WithEvents ActiveProfileTxBx As TextBox
+    Friend WithEvents TimeLbl As Label
+    Friend WithEvents SP1Lbl As Label
+    Friend WithEvents SP1TxBx As TextBox
+    Friend WithEvents SP2Lbl As Label
+    Friend WithEvents SP2TxBx As TextBox
+    Friend WithEvents Alarm2Lbl As Label
+    Friend WithEvents Alm2TxBx As TextBox
+    Friend WithEvents Alarm1Lbl As Label
+    Friend WithEvents Alm1TxBx As TextBox
+    Friend WithEvents ComLbl As Label
+    Friend WithEvents ProfileListLbl As Label
+    Friend WithEvents NetworkLbl As Label
+    Friend WithEvents ActiveCntrlLbl As Label
+    Friend WithEvents ActiveCntrlTxBx As TextBox
+    Friend WithEvents ComStatusLbl As Label
+    Friend WithEvents ReadTimer As Timer
+    Friend WithEvents ControlCmBx As ComboBox
+    Friend WithEvents StepTimeTxBx As TextBox
+    Friend WithEvents TotalTimeTxBx As TextBox
+    Friend WithEvents TotalTimeLbl As Label
+    Friend WithEvents RefreshBtn As Button
+    Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RegistrationToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ProfileCmBx As ComboBox
+    Friend WithEvents TestBtn As Button
+    Friend WithEvents ExitToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PVStatusLbl As Label
+    Friend WithEvents HelpToolStripMenuItem1 As ToolStripMenuItem
+
+    Friend WithEvents HelpProvider1 As HelpProvider
+    Friend WithEvents LimitStateLbl As Label
+    Friend WithEvents LimStateTxBx As TextBox
+    Friend WithEvents LimitLbl As Label
+    Friend WithEvents LimitValueTxBx As TextBox
+    Friend WithEvents ProfileGpBx As GroupBox
+    Friend WithEvents EventLbl1 As Label
+    Friend WithEvents EventTxBx1 As TextBox
+    Friend WithEvents EventLbl2 As Label
+    Friend WithEvents EventTxBx2 As TextBox
+    Friend WithEvents EventLbl3 As Label
+    Friend WithEvents EventTxBx3 As TextBox
+    Friend WithEvents EventLbl4 As Label
+    Friend WithEvents EventTxBx4 As TextBox
+End Class
