@@ -48,7 +48,7 @@ Partial Public Class Main
             Directory.CreateDirectory(directorySelected2)
         End If
 
-        Dim aaa As String = directorySelected2 & "\CodeData_dt.XML"
+        Dim aaa As String = directorySelected2 & "\CodeData_dt.xml"
         If File.Exists(aaa) = False Then
             'creates code data table
 

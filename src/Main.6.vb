@@ -349,7 +349,7 @@ Partial Class Main
                     ' closed, only the zone fields, the limit and zone 1 heat/cool text written
                     ' above, and the controller list at the end are refreshed.
                     If Enabled1 = "1" And Enabled2 = "True" Then
-                        If SavedValues(ActControl - 1).Item("PSstring") IsNot DBNull.Value Then
+                        If SavedValues.Rows(ActControl - 1).Item("PSstring") IsNot DBNull.Value Then
                             ProfileStatusTxBx.Text = SavedValues.Rows(ActControl - 1).Item("PSstring")
 
                             ' The text is assigned before this Select, so a value outside the

@@ -5,6 +5,8 @@ Imports System.Security.AccessControl
 Public Class Permission
 
     Public Shared Sub PreventDelete(FilePath1 As String)
+        '' Windows file permissions only; Mono elsewhere has none to set
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Exit Sub
 
         '' Block file delete permission
         Dim MyUserName1 As String = "Everyone"
@@ -20,6 +22,8 @@ Public Class Permission
 
     End Sub
     Public Shared Sub AllowDelete(FilePath1 As String)
+        '' Windows file permissions only; Mono elsewhere has none to set
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Exit Sub
 
         '' Allow file delete permission
         Dim MyUserName1 As String = "Everyone"
