@@ -36,6 +36,7 @@ Partial Class Config
         Me.EnableCkBx = New System.Windows.Forms.CheckBox()
         Me.InfoLbl = New System.Windows.Forms.Label()
         Me.ShowPWBtn = New System.Windows.Forms.Button()
+        Me.ConnectBtn = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'SaveBtn
@@ -160,11 +161,23 @@ Partial Class Config
         Me.ShowPWBtn.TabIndex = 46
         Me.ShowPWBtn.UseVisualStyleBackColor = True
         '
+        'ConnectBtn
+        '
+        Me.ConnectBtn.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
+        Me.ConnectBtn.Location = New System.Drawing.Point(494, 275)
+        Me.ConnectBtn.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.ConnectBtn.Name = "ConnectBtn"
+        Me.ConnectBtn.Size = New System.Drawing.Size(112, 54)
+        Me.ConnectBtn.TabIndex = 47
+        Me.ConnectBtn.Text = "Connect" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "to Server"
+        Me.ConnectBtn.UseVisualStyleBackColor = True
+        '
         'Config
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(700, 338)
+        Me.Controls.Add(Me.ConnectBtn)
         Me.Controls.Add(Me.ShowPWBtn)
         Me.Controls.Add(Me.InfoLbl)
         Me.Controls.Add(Me.EnableCkBx)
@@ -199,4 +212,5 @@ Partial Class Config
     Friend WithEvents EnableCkBx As CheckBox
     Friend WithEvents InfoLbl As Label
     Friend WithEvents ShowPWBtn As Button
+    Friend WithEvents ConnectBtn As Button
 End Class

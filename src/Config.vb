@@ -53,7 +53,7 @@ Public Class Config
             ShowPWBtn.BackColor = Color.Transparent
         End If
     End Sub
-    Private Async Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Async Sub Button2_Click(sender As Object, e As EventArgs) Handles ConnectBtn.Click
         Try
             If PortTxBx.Text <> "" And UserTxBx.Text <> "" And PWTxBx.Text <> "" And UrlTxBx.Text <> "" Then
                 If RandomNumber = 0 Or RandomNumber Is Nothing Then

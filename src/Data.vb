@@ -16,8 +16,8 @@ Public Class Data
         Main.PV1TxBx.Text = Main.SavedValues.Rows(Controller - 1)("PV1")
         Main.SP1TxBx.Text = Main.SavedValues.Rows(Controller - 1)("SP1")
         Main.PV2TxBx.Text = Main.SavedValues.Rows(Controller - 1)("PV2")
-        Main.SP2TxBx.Text = Main.StepTimeTxBx.Text = Main.SavedValues.Rows(Controller - 1)("SP2")
-        Main.SP2TxBx.Text = Main.StepTimeTxBx.Text = Main.SavedValues.Rows(Controller - 1)("HPWR1")
-        Main.SP2TxBx.Text = Main.StepTimeTxBx.Text = Main.SavedValues.Rows(Controller - 1)("CPWR1")
+        Main.SP2TxBx.Text = Main.SavedValues.Rows(Controller - 1)("SP2")
+        Main.HeatTxBx1.Text = Main.SavedValues.Rows(Controller - 1)("HPWR1")
+        Main.CoolTxBx1.Text = Main.SavedValues.Rows(Controller - 1)("CPWR1")
     End Sub
 End Class

@@ -493,44 +493,44 @@ Partial Public Class Main
                         SavedValues.Rows(i - 1)("RCMode1") = Encoding.UTF8.GetString(e.ApplicationMessage.Payload)
                         Select Case SavedValues.Rows(i - 1)("RCMode1")
                             Case "Auto"
-                                SavedValues.Rows(ActControl - 1)("RCMode1") = "Auto"
+                                SavedValues.Rows(i - 1)("RCMode1") = "Auto"
                             Case "Man"
-                                SavedValues.Rows(ActControl - 1)("RCMode1") = "Man"
+                                SavedValues.Rows(i - 1)("RCMode1") = "Man"
                             Case "Off"
-                                SavedValues.Rows(ActControl - 1)("RCMode1") = "Off"
+                                SavedValues.Rows(i - 1)("RCMode1") = "Off"
                         End Select
 
                     Case "F4T/C" & i.ToString & "/RCMode2"
                         SavedValues.Rows(i - 1)("RCMode2") = Encoding.UTF8.GetString(e.ApplicationMessage.Payload)
                         Select Case SavedValues.Rows(i - 1)("RCMode2")
                             Case "Auto"
-                                SavedValues.Rows(ActControl - 1)("RCMode2") = "Auto"
+                                SavedValues.Rows(i - 1)("RCMode2") = "Auto"
                             Case "Man"
-                                SavedValues.Rows(ActControl - 1)("RCMode2") = "Man"
+                                SavedValues.Rows(i - 1)("RCMode2") = "Man"
                             Case "Off"
-                                SavedValues.Rows(ActControl - 1)("RCMode2") = "Off"
+                                SavedValues.Rows(i - 1)("RCMode2") = "Off"
                         End Select
 
                     Case "F4T/C" & i.ToString & "/RCMode3"
                         SavedValues.Rows(i - 1)("RCMode3") = Encoding.UTF8.GetString(e.ApplicationMessage.Payload)
                         Select Case SavedValues.Rows(i - 1)("RCMode3")
                             Case "Auto"
-                                SavedValues.Rows(ActControl - 1)("RCMode3") = "Auto"
+                                SavedValues.Rows(i - 1)("RCMode3") = "Auto"
                             Case "Man"
-                                SavedValues.Rows(ActControl - 1)("RCMode3") = "Man"
+                                SavedValues.Rows(i - 1)("RCMode3") = "Man"
                             Case "Off"
-                                SavedValues.Rows(ActControl - 1)("RCMode3") = "Off"
+                                SavedValues.Rows(i - 1)("RCMode3") = "Off"
                         End Select
 
                     Case "F4T/C" & i.ToString & "/RCMode4"
                         SavedValues.Rows(i - 1)("RCMode4") = Encoding.UTF8.GetString(e.ApplicationMessage.Payload)
                         Select Case SavedValues.Rows(i - 1)("RCMode4")
                             Case "Auto"
-                                SavedValues.Rows(ActControl - 1)("RCMode4") = "Auto"
+                                SavedValues.Rows(i - 1)("RCMode4") = "Auto"
                             Case "Man"
-                                SavedValues.Rows(ActControl - 1)("RCMode4") = "Man"
+                                SavedValues.Rows(i - 1)("RCMode4") = "Man"
                             Case "Off"
-                                SavedValues.Rows(ActControl - 1)("RCMode4") = "Off"
+                                SavedValues.Rows(i - 1)("RCMode4") = "Off"
                         End Select
                 End Select
             Next
