@@ -38,7 +38,6 @@ Partial Class Splash1
         '
         'SplashTimer
         '
-        Me.SplashTimer.Enabled = True
         Me.SplashTimer.Interval = 1500
         '
         'Splash1
