@@ -157,6 +157,7 @@ Namespace Global.MQTTnet.Client
             Return Task.Run(Sub()
                                 If Not IsConnected Then Return
                                 WritePacket(&HE0, New List(Of Byte))
+                                _IsConnected = False
                                 _tcp.Close()
                             End Sub)
         End Function

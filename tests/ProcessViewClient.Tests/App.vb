@@ -38,12 +38,14 @@ End Class
 
 ''' <summary>
 ''' One thread with a message loop, as the program has: every form call goes through Run. A timer
-''' on it notes each message box's text and answers it with Answer.
+''' on another thread notes each message box's text and answers it with Answer, also a box that a
+''' pool thread shows while the UI thread waits.
 ''' </summary>
 Public Class Ui
     Public Shared Answer As DialogResult = DialogResult.OK
     Public Shared ReadOnly Messages As New List(Of String)
     Private Shared Marshal As Control
+    Private Shared Answerer As Threading.Timer
 
     Public Shared Sub Start()
         Dim ready As New ManualResetEvent(False)
@@ -51,27 +53,30 @@ Public Class Ui
                                          Marshal = New Control()
                                          Marshal.CreateControl()
                                          Dim handle As IntPtr = Marshal.Handle
-                                         Dim answerer As New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
-                                         AddHandler answerer.Tick, AddressOf AnswerMessageBoxes
                                          ready.Set()
                                          Application.Run()
                                      End Sub) With {.IsBackground = True}
         loopThread.SetApartmentState(ApartmentState.STA)
         loopThread.Start()
         ready.WaitOne()
+        Answerer = New Threading.Timer(AddressOf AnswerMessageBoxes, Nothing, 100, 100)
     End Sub
 
-    Private Shared Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
-        For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If box.GetType().Name = "MessageBoxForm" AndAlso box.Tag Is Nothing Then
-                box.Tag = "answered"
-                SyncLock Messages
-                    Messages.Add(CStr(box.GetType().GetProperty("UIAMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                End SyncLock
-                Dim reply As DialogResult = Answer
-                box.BeginInvoke(New Action(Sub() box.DialogResult = reply))
-            End If
-        Next
+    Private Shared Sub AnswerMessageBoxes(state As Object)
+        Try
+            For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If box.GetType().Name = "MessageBoxForm" AndAlso box.Tag Is Nothing Then
+                    box.Tag = "answered"
+                    SyncLock Messages
+                        Messages.Add(CStr(box.GetType().GetProperty("UIAMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                    End SyncLock
+                    Dim reply As DialogResult = Answer
+                    box.BeginInvoke(New Action(Sub() box.DialogResult = reply))
+                End If
+            Next
+        Catch ex As InvalidOperationException
+            ' The list of open forms changed while it was read; the next tick reads it again.
+        End Try
     End Sub
 
     Public Shared Sub Run(action As Action)
@@ -100,10 +105,21 @@ Public Class Ui
         End While
     End Sub
 
-    Public Shared Function Said(text As String) As Boolean
+    Public Shared Sub Forget()
         SyncLock Messages
-            Return Messages.Contains(text)
+            Messages.Clear()
         End SyncLock
+    End Sub
+
+    Public Shared Function Said(text As String) As Boolean
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
+        Do
+            SyncLock Messages
+                If Messages.Contains(text) Then Return True
+            End SyncLock
+            Thread.Sleep(50)
+        Loop While DateTime.Now < deadline
+        Return False
     End Function
 End Class
 
@@ -114,9 +130,14 @@ End Class
 Public Class App
     Public Shared Function Start(Optional answer As DialogResult = DialogResult.OK) As Main
         Ui.Answer = answer
-        SyncLock Ui.Messages
-            Ui.Messages.Clear()
-        End SyncLock
+        Ui.Forget()
+        ' What a failed test left open goes, as it would with its process.
+        Ui.Run(Sub()
+                   For Each open As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                       If TypeOf open Is Main Then Quit(open)
+                       open.Close()
+                   Next
+               End Sub)
         Return Ui.Read(Function()
                            Main.Setting = New ServerParameters
                            Main.SavedValues = New DataTable
