@@ -2307,6 +2307,9 @@ Partial Class Main
         ' 
         AutoScaleDimensions = New SizeF(7F, 15F)
         AutoScaleMode = AutoScaleMode.Font
+        ' The 7 x 15 above is Segoe UI 9, the default font where this form was drawn; net48's
+        ' smaller default would scale the labels below the height of their text.
+        Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point)
         ClientSize = New Size(1212, 797)
         ControlBox = False
         Controls.Add(GroupBox1)
