@@ -21,8 +21,8 @@ Public Class AppFixture
         ' A run that was stopped leaves the kept folder, and a test's folder where it stood.
         If Directory.Exists(KeptFolder) And Directory.Exists(SettingsFolder) Then Directory.Delete(SettingsFolder, True)
         If Directory.Exists(SettingsFolder) Then Directory.Move(SettingsFolder, KeptFolder)
-        Process.Start("mosquitto_sub", "-h 127.0.0.1 -t F4T/# -t PV/# --remove-retained -W 1").WaitForExit()
         Ui.Start()
+        Process.Start("mosquitto_sub", "-h 127.0.0.1 -t F4T/# -t PV/# --remove-retained -W 1").WaitForExit()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -49,16 +49,22 @@ Public Class Ui
 
     Public Shared Sub Start()
         Dim ready As New ManualResetEvent(False)
+        Dim failure As Exception = Nothing
         Dim loopThread As New Thread(Sub()
-                                         Marshal = New Control()
-                                         Marshal.CreateControl()
-                                         Dim handle As IntPtr = Marshal.Handle
+                                         Try
+                                             Marshal = New Control()
+                                             Marshal.CreateControl()
+                                             Dim handle As IntPtr = Marshal.Handle
+                                         Catch ex As Exception
+                                             failure = ex
+                                         End Try
                                          ready.Set()
-                                         Application.Run()
+                                         If failure Is Nothing Then Application.Run()
                                      End Sub) With {.IsBackground = True}
         loopThread.SetApartmentState(ApartmentState.STA)
         loopThread.Start()
         ready.WaitOne()
+        If failure IsNot Nothing Then Throw New Exception("Windows Forms did not start: " & failure.GetBaseException().Message, failure)
         Answerer = New Threading.Timer(AddressOf AnswerMessageBoxes, Nothing, 100, 100)
     End Sub
 
