@@ -94,6 +94,8 @@ Public Class Config
                 If MessageBox.Show("The Client is currently connected to the server, are you sure you want to disconnect?", "caption", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                     Await My.Forms.Main.mqClient.DisconnectAsync().ConfigureAwait(False)
                     MessageBox.Show("Client has been disconnected!")
+                Else
+                    EnableCkBx.Checked = True
                 End If
             End If
         End If

@@ -21,15 +21,16 @@ Public Class File1
         ' The read-only attribute is cleared only after serialization and close succeed.
         Try
             'Create the XML Writer
-            Dim writer As Xml.XmlWriter = Xml.XmlWriter.Create(FileName, xmlws)
-            'Create the XML Serializer.
-            Dim serializer As New Xml.Serialization.XmlSerializer(objType)
-            'Serialize our object using the desired XMLWriter with no Namespace
-            serializer.Serialize(writer, DataToSerialize, ns)
-            'Flush the stream
-            writer.Flush()
-            'Close the Stream
-            writer.Close()
+            Using writer As Xml.XmlWriter = Xml.XmlWriter.Create(FileName, xmlws)
+                'Create the XML Serializer.
+                Dim serializer As New Xml.Serialization.XmlSerializer(objType)
+                'Serialize our object using the desired XMLWriter with no Namespace
+                serializer.Serialize(writer, DataToSerialize, ns)
+                'Flush the stream
+                writer.Flush()
+                'Close the Stream
+                writer.Close()
+            End Using
 
             'Clear the read-only attribute
             IO.File.SetAttributes(FileName,

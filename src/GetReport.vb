@@ -13,9 +13,10 @@ Public Class GetReport
             Try
                 ' Uses the runtime type of SettingTemp, so it must not be Nothing.
                 Dim ser = New XmlSerializer(SettingTemp.GetType)
-                Dim reader = New IO.FileStream(filePath, IO.FileMode.Open)
-                SettingTemp = CType(ser.Deserialize(reader), ServerParameters)
-                reader.Close()
+                Using reader = New IO.FileStream(filePath, IO.FileMode.Open)
+                    SettingTemp = CType(ser.Deserialize(reader), ServerParameters)
+                    reader.Close()
+                End Using
             Catch ex As Exception
                 MessageBox.Show(ex.ToString())
             End Try

@@ -363,6 +363,7 @@ Partial Public Class Main
 
             ReadTimer.Enabled = True
         Catch ex As Exception
+            WaitPopup.Close()
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -86,10 +86,9 @@ Partial Class Main
                     PVClientStatus = False
                 End If
 
-                ' Because of the Or, a non-empty controller list alone shows the client as
-                ' on-line. This holds even on a tick where the branch above has just set
-                ' PVClientStatus to False.
-                If PVClientStatus = True Or ControlCmBx.Items.Count > 0 Then
+                ' The client shows as on-line only while PVClientStatus is True, so the branch
+                ' above, which clears it, shows it off-line.
+                If PVClientStatus = True And ControlCmBx.Items.Count > 0 Then
                     PVStatusLbl.Text = "ProcessView Client On-line"
                     PVStatusLbl.ForeColor = Color.DarkGreen
                 Else
@@ -162,13 +161,12 @@ Partial Class Main
 
                     Else
 
-                        ' MessageBox.Show blocks this handler until the user closes the box. The
-                        ' flag below is set only afterwards.
-                        MessageBox.Show("Client is not connected, please restart the software and try to get a connection!")
                         ' When the client is not connected, the message is dropped rather than
-                        ' retried. The flag is set anyway, so later ticks never publish it, even
-                        ' once a connection exists.
+                        ' retried. The flag is set anyway, before the box, so the ticks that run
+                        ' while the box is open show no second one, and later ticks never publish
+                        ' it, even once a connection exists.
                         FirstTime = True
+                        MessageBox.Show("Client is not connected, please restart the software and try to get a connection!")
 
                     End If
                 End If
@@ -356,7 +354,7 @@ Partial Class Main
                             ' listed cases is shown but keeps the colours from the previous tick.
                             Select Case SavedValues.Rows(ActControl - 1).Item("PSstring") 'Index counter for colors per state here will be "ActControl-1"
 
-                                Case ""
+                                Case "", " "
                                     ProfileStatusTxBx.BackColor = Color.White
                                     ProfileStatusTxBx.ForeColor = Color.White
                                 Case Is = "Running"
@@ -1215,7 +1213,7 @@ Partial Class Main
                         'For each button for this control mode, if cmode has a value assigned then we can enable the button
                         'CurCmodeLbl will be assigned with a string (name of Control Mode) based on what value is placed in each control mode display
 
-                        If SavedValues.Rows(ActControl - 1).Item("RCMode1") IsNot "" Then
+                        If Trim(SavedValues.Rows(ActControl - 1).Item("RCMode1")) <> "" Then
 
                             CModeCmBx1.Enabled = True
 
@@ -1232,7 +1230,7 @@ Partial Class Main
 
                         End If
 
-                        If SavedValues.Rows(ActControl - 1).Item("RCMode2") IsNot "" Then
+                        If Trim(SavedValues.Rows(ActControl - 1).Item("RCMode2")) <> "" Then
 
                             CModeCmBx2.Enabled = True
 
@@ -1249,7 +1247,7 @@ Partial Class Main
 
                         End If
 
-                        If SavedValues.Rows(ActControl - 1).Item("RCMode3") IsNot "" Then
+                        If Trim(SavedValues.Rows(ActControl - 1).Item("RCMode3")) <> "" Then
 
                             CModeCmBx3.Enabled = True
 
@@ -1266,7 +1264,7 @@ Partial Class Main
 
                         End If
 
-                        If SavedValues.Rows(ActControl - 1).Item("RCMode4") IsNot "" Then
+                        If Trim(SavedValues.Rows(ActControl - 1).Item("RCMode4")) <> "" Then
 
                             CModeCmBx4.Enabled = True
 
@@ -1312,7 +1310,7 @@ Partial Class Main
                     ' example row 2 with "3:Controller Empty". The loop runs on every tick that
                     ' has data, outside the Enabled1/Enabled2 gates.
                     For j = 0 To 9
-                        If SavedValues.Rows(j).Item("CNM") IsNot (j + 1).ToString() & ":Controller Empty" Then
+                        If SavedValues.Rows(j).Item("CNM") <> (j + 1).ToString() & ":Controller Empty" Then
                             ControlCmBx.Items(j) = SavedValues.Rows(j).Item("CNM")
 
                         End If
@@ -1323,8 +1321,11 @@ Partial Class Main
         Catch ex As Exception
             ' Any exception in the tick ends the rest of this refresh and shows only the message
             ' text. Causes include a failed publish, a bad row index or a non-numeric analog
-            ' value. The next tick starts again from the top.
+            ' value. The timer waits while the box is open, so a lasting fault shows one box at a
+            ' time; the next tick starts again from the top.
+            ReadTimer.Enabled = False
             MessageBox.Show(ex.Message)
+            ReadTimer.Enabled = True
         End Try
 
     End Sub

@@ -40,8 +40,12 @@ Partial Public Class Main
         ' When disconnected, the refresh is dropped silently, whereas the other handlers warn the
         ' operator.
         If mqClient.IsConnected Then
-            Dim message = New MqttApplicationMessageBuilder().WithTopic(s).WithPayload(sd).WithAtLeastOnceQoS.WithRetainFlag(True).Build()
-            Await mqClient.PublishAsync(message)
+            Try
+                Dim message = New MqttApplicationMessageBuilder().WithTopic(s).WithPayload(sd).WithAtLeastOnceQoS.WithRetainFlag(True).Build()
+                Await mqClient.PublishAsync(message)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End If
 
 
@@ -130,8 +134,12 @@ Partial Public Class Main
             End Select
             sd = ClientID1 & "#True"
             If mqClient.IsConnected Then
-                Dim message = New MqttApplicationMessageBuilder().WithTopic(s).WithPayload(sd).WithAtLeastOnceQoS.WithRetainFlag(False).Build()
-                Await mqClient.PublishAsync(message)
+                Try
+                    Dim message = New MqttApplicationMessageBuilder().WithTopic(s).WithPayload(sd).WithAtLeastOnceQoS.WithRetainFlag(False).Build()
+                    Await mqClient.PublishAsync(message)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                End Try
             Else
                 MessageBox.Show("ProcessView Client is not connected, please establish a good connection!")
             End If
@@ -168,8 +176,12 @@ Partial Public Class Main
             End Select
             Dim sd As String = ClientID1 & "#True"
             If mqClient.IsConnected Then
-                Dim message = New MqttApplicationMessageBuilder().WithTopic(s).WithPayload(sd).WithAtLeastOnceQoS.WithRetainFlag(False).Build()
-                Await mqClient.PublishAsync(message)
+                Try
+                    Dim message = New MqttApplicationMessageBuilder().WithTopic(s).WithPayload(sd).WithAtLeastOnceQoS.WithRetainFlag(False).Build()
+                    Await mqClient.PublishAsync(message)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                End Try
             Else
                 MessageBox.Show("ProcessView Client is not connected, please establish a good connection!")
             End If
@@ -206,8 +218,12 @@ Partial Public Class Main
 
             Dim sd As String = ClientID1 & "#True"
             If mqClient.IsConnected Then
-                Dim message = New MqttApplicationMessageBuilder().WithTopic(s).WithPayload(sd).WithAtLeastOnceQoS.WithRetainFlag(False).Build()
-                Await mqClient.PublishAsync(message)
+                Try
+                    Dim message = New MqttApplicationMessageBuilder().WithTopic(s).WithPayload(sd).WithAtLeastOnceQoS.WithRetainFlag(False).Build()
+                    Await mqClient.PublishAsync(message)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                End Try
             Else
                 MessageBox.Show("ProcessView Client is not connected, please establish a good connection!")
             End If

@@ -13,7 +13,7 @@ Namespace My
                 If _highDpiMode.HasValue Then
                     Return _highDpiMode.Value
                 End If
-                Return My.Application.HighDpiMode
+                Return Windows.Forms.HighDpiMode.SystemAware
             End Get
             Set(value As Windows.Forms.HighDpiMode)
                 _highDpiMode = value

@@ -1,3 +1,5 @@
+Imports System.Net
+Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Text
 Imports System.Threading
@@ -39,10 +41,11 @@ End Class
 ''' <summary>
 ''' One thread with a message loop, as the program has: every form call goes through Run. A timer
 ''' on another thread notes each message box's text and answers it with Answer, also a box that a
-''' pool thread shows while the UI thread waits.
+''' pool thread shows while the UI thread waits. While Hold is set, boxes stay open.
 ''' </summary>
 Public Class Ui
     Public Shared Answer As DialogResult = DialogResult.OK
+    Public Shared Hold As Boolean
     Public Shared ReadOnly Messages As New List(Of String)
     Private Shared Marshal As Control
     Private Shared Answerer As Threading.Timer
@@ -69,6 +72,7 @@ Public Class Ui
     End Sub
 
     Private Shared Sub AnswerMessageBoxes(state As Object)
+        If Hold Then Return
         Try
             For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
                 If box.GetType().Name = "MessageBoxForm" AndAlso box.Tag Is Nothing Then
@@ -111,6 +115,10 @@ Public Class Ui
         End While
     End Sub
 
+    Public Shared Function OpenBoxes() As Integer
+        Return Read(Function() Application.OpenForms.Cast(Of Form).Count(Function(box) box.GetType().Name = "MessageBoxForm"))
+    End Function
+
     Public Shared Sub Forget()
         SyncLock Messages
             Messages.Clear()
@@ -136,6 +144,7 @@ End Class
 Public Class App
     Public Shared Function Start(Optional answer As DialogResult = DialogResult.OK) As Main
         Ui.Answer = answer
+        Ui.Hold = False
         Ui.Forget()
         ' What a failed test left open goes, as it would with its process.
         Ui.Run(Sub()
@@ -216,5 +225,50 @@ Public Class Peer
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Client.DisconnectAsync().Wait()
+    End Sub
+End Class
+
+''' <summary>
+''' A broker on a free local port for one client: it takes the CONNECT and the first
+''' subscriptions, then drops the connection at the next SUBSCRIBE or at the first PUBLISH.
+''' </summary>
+Public Class DroppingBroker
+    Private ReadOnly Listener As New TcpListener(IPAddress.Loopback, 0)
+    Public ReadOnly Port As Integer
+
+    Public Sub New(subscriptions As Integer)
+        Listener.Start()
+        Port = CType(Listener.LocalEndpoint, IPEndPoint).Port
+        Dim serving As New Thread(Sub() Serve(subscriptions)) With {.IsBackground = True}
+        serving.Start()
+    End Sub
+
+    Private Sub Serve(subscriptions As Integer)
+        Try
+            Using client As TcpClient = Listener.AcceptTcpClient()
+                Listener.Stop()
+                Dim stream As NetworkStream = client.GetStream()
+                Do
+                    Dim header As Integer = stream.ReadByte()
+                    Dim length As Integer = 0, shift As Integer = 0, digit As Integer
+                    Do
+                        digit = stream.ReadByte()
+                        length += (digit And 127) << shift
+                        shift += 7
+                    Loop While digit >= 128
+                    Dim body As Byte() = New BinaryReader(stream).ReadBytes(length)
+                    If header >> 4 = 1 Then
+                        stream.Write({&H20, 2, 0, 0}, 0, 4)
+                    ElseIf header >> 4 = 8 And subscriptions > 0 And body.Length = length Then
+                        subscriptions -= 1
+                        stream.Write({&H90, 3, body(0), body(1), 0}, 0, 5)
+                    Else
+                        Exit Do
+                    End If
+                Loop
+            End Using
+        Catch ex As IOException
+            ' The client went first.
+        End Try
     End Sub
 End Class

@@ -195,4 +195,46 @@ Public Class ControllerTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ACommandIntoADroppedConnectionIsShown()
+        App.Configure(1883, False)
+        Dim form As Main = App.Start(DialogResult.Yes)
+        For Each handler In {"StopBtn_Click", "PauseBtn_Click", "ResumeBtn_Click", "Button5_Click"}
+            Main.Setting.ServerPort = New DroppingBroker(0).Port
+            Ui.Run(Sub() form.Connect("1", "", "", "").Wait())
+            Ui.Forget()
+            App.Handle(form, handler)
+            Assert.True(Ui.Said("The connection to the MQTT server was closed."), handler)
+        Next
+        App.Quit(form)
+    End Sub
+
+    <Fact>
+    Public Sub TheTickShowsOneBoxAtATime()
+        ' Not connected at the first tick.
+        App.Configure(1883, True)
+        Dim form As Main = Nothing
+        Ui.Run(Sub()
+                   form = App.Start()
+                   form.mqClient.DisconnectAsync().Wait()
+                   Ui.Hold = True
+               End Sub)
+        Threading.Thread.Sleep(1600)
+        Assert.Equal(1, Ui.OpenBoxes())
+        Ui.Hold = False
+        Assert.True(Ui.Said("Client is not connected, please restart the software and try to get a connection!"))
+
+        ' The first tick's publish is dropped.
+        App.Configure(New DroppingBroker(Integer.MaxValue).Port, True)
+        Ui.Run(Sub()
+                   form = App.Start()
+                   Ui.Hold = True
+               End Sub)
+        Threading.Thread.Sleep(1600)
+        Assert.Equal(1, Ui.OpenBoxes())
+        Ui.Hold = False
+        Assert.True(Ui.Said("The connection to the MQTT server was closed."))
+        App.Quit(form)
+    End Sub
+
 End Class

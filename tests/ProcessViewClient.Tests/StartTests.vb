@@ -28,4 +28,18 @@ Public Class StartTests
         App.Quit(form)
     End Sub
 
+    <Fact>
+    Public Sub AStartWhoseConnectionDropsWhileSubscribingClosesTheWaitPopup()
+        App.Configure(New DroppingBroker(1).Port, True)
+        Dim form As Main = App.Start()
+        Assert.Contains(Ui.Messages, Function(m) m.Contains("The connection to the MQTT server was closed."))
+        Assert.False(Ui.Read(Function() Application.OpenForms.OfType(Of WaitPopup).Any()))
+        App.Quit(form)
+    End Sub
+
+    <Fact>
+    Public Sub TheHighDpiModeIsSystemAwareUntilOneIsSet()
+        Assert.Equal(ProcessViewClient.Windows.Forms.HighDpiMode.SystemAware, New ProcessViewClient.My.MyApplication().HighDpiMode)
+    End Sub
+
 End Class
