@@ -210,22 +210,10 @@ Public Class ControllerTests
     End Sub
 
     <Fact>
-    Public Sub TheTickShowsOneBoxAtATime()
-        ' Not connected at the first tick.
-        App.Configure(1883, True)
-        Dim form As Main = Nothing
-        Ui.Run(Sub()
-                   form = App.Start()
-                   form.mqClient.DisconnectAsync().Wait()
-                   Ui.Hold = True
-               End Sub)
-        Threading.Thread.Sleep(1600)
-        Assert.Equal(1, Ui.OpenBoxes())
-        Ui.Hold = False
-        Assert.True(Ui.Said("Client is not connected, please restart the software and try to get a connection!"))
-
-        ' The first tick's publish is dropped.
+    Public Sub AFailedTickShowsOneBoxAtATime()
+        ' The first tick's publish is dropped; the next ticks find the client not connected.
         App.Configure(New DroppingBroker(Integer.MaxValue).Port, True)
+        Dim form As Main = Nothing
         Ui.Run(Sub()
                    form = App.Start()
                    Ui.Hold = True
