@@ -14,26 +14,22 @@ Partial Public Class Main
 
             ' Selection changes made before Isloaded is True publish nothing.
             If Isloaded = True Then
-                ' Despite the names, topic holds the payload (the mode text) and message holds the
-                ' MQTT topic.
-                Dim topic As String = "Auto"
-                Dim message As String = ""
-                Dim sender1Index As Integer = 0
-                sender1Index = CModeCmBx1.SelectedIndex
+                Dim payload As String = "Auto"
+                Dim topic As String = ""
 
                 ' Index 0, 1, 2 maps to Auto, Man, Off; any other index, including -1 for no
                 ' selection, leaves the default "Auto".
-                Select Case sender1Index
+                Select Case CModeCmBx1.SelectedIndex
                     Case 0
-                        topic = "Auto"
+                        payload = "Auto"
                     Case 1
-                        topic = "Man"
+                        payload = "Man"
                     Case 2
-                        topic = "Off"
+                        payload = "Off"
                 End Select
                 ' Controllers are numbered from 1, so ControlCmBx index 0 gives "F4T/C1/CMode1";
                 ' with nothing selected there, index -1 gives "F4T/C0/CMode1".
-                message = "F4T/C" & (ControlCmBx.SelectedIndex + 1).ToString & "/CMode1"
+                topic = "F4T/C" & (ControlCmBx.SelectedIndex + 1).ToString & "/CMode1"
 
                 'if the Client is connected, we can publish messages
                 If mqClient.IsConnected Then
@@ -43,7 +39,7 @@ Partial Public Class Main
                     ' with no retain flag a subscriber that connects later does not receive it.
                     Try
                         ' prepare the message
-                        Dim mqMessage = New MqttApplicationMessageBuilder().WithTopic(message).WithPayload(topic).WithAtLeastOnceQoS().WithRetainFlag(False).Build()
+                        Dim mqMessage = New MqttApplicationMessageBuilder().WithTopic(topic).WithPayload(payload).WithAtLeastOnceQoS().WithRetainFlag(False).Build()
 
 
                         ' Publish failures are shown to the operator; the combo box keeps the new
@@ -71,27 +67,25 @@ Partial Public Class Main
         Try
 
             If Isloaded = True Then
-                Dim topic As String = "Auto"
-                Dim message As String = ""
-                Dim sender2Index As Integer = 0
-                sender2Index = CModeCmBx2.SelectedIndex
+                Dim payload As String = "Auto"
+                Dim topic As String = ""
 
-                Select Case sender2Index
+                Select Case CModeCmBx2.SelectedIndex
                     Case 0
-                        topic = "Auto"
+                        payload = "Auto"
                     Case 1
-                        topic = "Man"
+                        payload = "Man"
                     Case 2
-                        topic = "Off"
+                        payload = "Off"
                 End Select
                 ' Same as the loop 1 handler, for loop 2.
-                message = "F4T/C" & (ControlCmBx.SelectedIndex + 1).ToString & "/CMode2"
+                topic = "F4T/C" & (ControlCmBx.SelectedIndex + 1).ToString & "/CMode2"
                 If mqClient.IsConnected Then
 
 
                     Try
                         ' prepare the message
-                        Dim mqMessage = New MqttApplicationMessageBuilder().WithTopic(message).WithPayload(topic).WithAtLeastOnceQoS().WithRetainFlag(False).Build()
+                        Dim mqMessage = New MqttApplicationMessageBuilder().WithTopic(topic).WithPayload(payload).WithAtLeastOnceQoS().WithRetainFlag(False).Build()
 
 
                         Await mqClient.PublishAsync(mqMessage)
@@ -117,27 +111,25 @@ Partial Public Class Main
         Try
 
             If Isloaded = True Then
-                Dim topic As String = "Auto"
-                Dim message As String = ""
-                Dim sender3Index As Integer = 0
-                sender3Index = CModeCmBx3.SelectedIndex
+                Dim payload As String = "Auto"
+                Dim topic As String = ""
 
-                Select Case sender3Index
+                Select Case CModeCmBx3.SelectedIndex
                     Case 0
-                        topic = "Auto"
+                        payload = "Auto"
                     Case 1
-                        topic = "Man"
+                        payload = "Man"
                     Case 2
-                        topic = "Off"
+                        payload = "Off"
                 End Select
                 ' Same as the loop 1 handler, for loop 3.
-                message = "F4T/C" & (ControlCmBx.SelectedIndex + 1).ToString & "/CMode3"
+                topic = "F4T/C" & (ControlCmBx.SelectedIndex + 1).ToString & "/CMode3"
                 If mqClient.IsConnected Then
 
 
                     Try
                         ' prepare the message
-                        Dim mqMessage = New MqttApplicationMessageBuilder().WithTopic(message).WithPayload(topic).WithAtLeastOnceQoS().WithRetainFlag(False).Build()
+                        Dim mqMessage = New MqttApplicationMessageBuilder().WithTopic(topic).WithPayload(payload).WithAtLeastOnceQoS().WithRetainFlag(False).Build()
 
 
                         Await mqClient.PublishAsync(mqMessage)
@@ -164,27 +156,25 @@ Partial Public Class Main
         Try
 
             If Isloaded = True Then
-                Dim topic As String = "Auto"
-                Dim message As String = ""
-                Dim sender4Index As Integer = 0
-                sender4Index = CModeCmBx4.SelectedIndex
+                Dim payload As String = "Auto"
+                Dim topic As String = ""
 
-                Select Case sender4Index
+                Select Case CModeCmBx4.SelectedIndex
                     Case 0
-                        topic = "Auto"
+                        payload = "Auto"
                     Case 1
-                        topic = "Man"
+                        payload = "Man"
                     Case 2
-                        topic = "Off"
+                        payload = "Off"
                 End Select
                 ' Same as the loop 1 handler, for loop 4.
-                message = "F4T/C" & (ControlCmBx.SelectedIndex + 1).ToString & "/CMode4"
+                topic = "F4T/C" & (ControlCmBx.SelectedIndex + 1).ToString & "/CMode4"
                 If mqClient.IsConnected Then
 
 
                     Try
                         ' prepare the message
-                        Dim mqMessage = New MqttApplicationMessageBuilder().WithTopic(message).WithPayload(topic).WithAtLeastOnceQoS().WithRetainFlag(False).Build()
+                        Dim mqMessage = New MqttApplicationMessageBuilder().WithTopic(topic).WithPayload(payload).WithAtLeastOnceQoS().WithRetainFlag(False).Build()
 
 
                         Await mqClient.PublishAsync(mqMessage)
