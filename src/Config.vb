@@ -24,7 +24,7 @@ Public Class Config
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles SaveBtn.Click
+    Private Sub SaveBtn_Click(sender As Object, e As EventArgs) Handles SaveBtn.Click
 
         folderPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessViewClient\Settings")
         fullPath = Path.Combine(folderPath, Filename2)
@@ -53,7 +53,7 @@ Public Class Config
             ShowPWBtn.BackColor = Color.Transparent
         End If
     End Sub
-    Private Async Sub Button2_Click(sender As Object, e As EventArgs) Handles ConnectBtn.Click
+    Private Async Sub ConnectBtn_Click(sender As Object, e As EventArgs) Handles ConnectBtn.Click
         Try
             If PortTxBx.Text <> "" And UserTxBx.Text <> "" And PWTxBx.Text <> "" And UrlTxBx.Text <> "" Then
                 If RandomNumber = 0 Or RandomNumber Is Nothing Then

@@ -151,7 +151,7 @@ Public Class ControllerTests
             End Using
 
             Main.ActControl = 3
-            App.Handle(form, "Button5_Click")
+            App.Handle(form, "RefreshBtn_Click")
             Using later As New Peer("F4T/C3/Res")
                 Assert.Equal("True", later.Text("F4T/C3/Res"))
                 Assert.True(later.Message("F4T/C3/Res").Retain)
@@ -166,7 +166,7 @@ Public Class ControllerTests
         Dim commands As String() = {"F4T/C1/Start", "F4T/C1/Stop", "F4T/C1/Pause", "F4T/C1/Resume", "F4T/C1/PAct", "F4T/C1/CMode1", "F4T/C1/CMode3"}
         Using peer As New Peer(commands)
             Dim form As Main = App.Start(DialogResult.Yes)
-            For Each handler In {"Button1_Click", "StopBtn_Click", "PauseBtn_Click", "ResumeBtn_Click"}
+            For Each handler In {"StartBtn_Click", "StopBtn_Click", "PauseBtn_Click", "ResumeBtn_Click"}
                 App.Handle(form, handler)
             Next
             Dim sent As String = form.ClientID1 & "#True"
@@ -199,7 +199,7 @@ Public Class ControllerTests
     Public Sub ACommandIntoADroppedConnectionIsShown()
         App.Configure(1883, False)
         Dim form As Main = App.Start(DialogResult.Yes)
-        For Each handler In {"StopBtn_Click", "PauseBtn_Click", "ResumeBtn_Click", "Button5_Click"}
+        For Each handler In {"StopBtn_Click", "PauseBtn_Click", "ResumeBtn_Click", "RefreshBtn_Click"}
             Main.Setting.ServerPort = New DroppingBroker(0).Port
             Ui.Run(Sub() form.Connect("1", "", "", "").Wait())
             Ui.Forget()
