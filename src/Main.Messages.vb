@@ -30,11 +30,11 @@ Partial Public Class Main
             ' controller number past the last row, and the Catch below handles it. Topics for
             ' controller 0, or for 11 and above, match no case and are ignored without any
             ' message.
-            For i As Integer = 1 To 10
+            For i As Integer = 1 To MaximumControllers
                 ' Each case compares the whole topic, so "F4T/C1/P1" cannot match a topic for
                 ' controller 10. A topic matches at most one value of i, but the loop still runs
                 ' all 10 passes.
-                Select Case e.ApplicationMessage.Topic.ToString
+                Select Case e.ApplicationMessage.Topic
                     ' The raw status code is written before it is mapped, so "PStat" keeps the
                     ' code even when no display text exists for it.
                     Case "F4T/C" & i.ToString & "/PStat"
@@ -116,12 +116,10 @@ Partial Public Class Main
                     ' same as the topic suffix.
                     Case "F4T/C" & i.ToString & "/Alm1"
                         SavedValues.Rows(i - 1)("Alm1") = Encoding.UTF8.GetString(e.ApplicationMessage.Payload)
-                        Dim tempAlm1 As String = SavedValues.Rows(i - 1)("Alm1")
                     Case "F4T/C" & i.ToString & "/ALbl1"
                         SavedValues.Rows(i - 1)("ALbl1") = Encoding.UTF8.GetString(e.ApplicationMessage.Payload)
                     Case "F4T/C" & i.ToString & "/Alm2"
                         SavedValues.Rows(i - 1)("Alm2") = Encoding.UTF8.GetString(e.ApplicationMessage.Payload)
-                        Dim tempAlm1 As String = SavedValues.Rows(i - 1)("Alm2")
                     Case "F4T/C" & i.ToString & "/ALbl2"
                         SavedValues.Rows(i - 1)("ALbl2") = Encoding.UTF8.GetString(e.ApplicationMessage.Payload)
 

@@ -440,7 +440,6 @@ Partial Class Main
                         EventLbl6.Text = SavedValues.Rows(ActControl - 1).Item("EV6")
                         EventLbl7.Text = SavedValues.Rows(ActControl - 1).Item("EV7")
                         EventLbl8.Text = SavedValues.Rows(ActControl - 1).Item("EV8")
-                        EventLbl8.Text = SavedValues.Rows(ActControl - 1).Item("EV8")
 
                         EventTxBx1.Text = SavedValues.Rows(ActControl - 1).Item("EVStat1")
                         EventTxBx2.Text = SavedValues.Rows(ActControl - 1).Item("EVStat2")
@@ -1304,12 +1303,12 @@ Partial Class Main
 
                     End If
 
-                    ' This loop always reads rows 0 to 9 and writes ControlCmBx items 0 to 9,
-                    ' regardless of MaximumControllers. Both the table and the combo box therefore
-                    ' need at least ten entries. Row j is compared with its own placeholder, for
-                    ' example row 2 with "3:Controller Empty". The loop runs on every tick that
-                    ' has data, outside the Enabled1/Enabled2 gates.
-                    For j = 0 To 9
+                    ' This loop reads the first MaximumControllers rows and writes the same
+                    ' ControlCmBx items, so the combo box needs that many entries. Row j is
+                    ' compared with its own placeholder, for example row 2 with "3:Controller
+                    ' Empty". The loop runs on every tick that has data, outside the
+                    ' Enabled1/Enabled2 gates.
+                    For j = 0 To MaximumControllers - 1
                         If SavedValues.Rows(j).Item("CNM") <> (j + 1).ToString() & ":Controller Empty" Then
                             ControlCmBx.Items(j) = SavedValues.Rows(j).Item("CNM")
 

@@ -171,7 +171,7 @@ Partial Public Class Main
             WaitPopup.WaitPBar.Value = 10
 
             Dim cnt As Integer = 1
-            For cnt = 1 To 10 Step 1
+            For cnt = 1 To MaximumControllers Step 1
                 Subscribe("F4T/C" & cnt.ToString & "/PStat").Wait()
                 Subscribe("F4T/C" & cnt.ToString & "/PStep").Wait()
                 Subscribe("F4T/C" & cnt.ToString & "/PType").Wait()

@@ -6,7 +6,6 @@ Imports MQTTnet.Client.Connecting
 Imports MQTTnet.Client.Disconnecting
 Imports MQTTnet.Client.Options
 Imports ProcessViewClient.Main
-Imports ProcessViewClient.Parameters
 Imports System.Runtime.InteropServices
 Imports System.Threading
 Imports System.Text
