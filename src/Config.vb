@@ -13,7 +13,7 @@ Public Class Config
     Dim RandomNumber
     Private Sub Config_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If File.Exists(Path.Combine(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ProcessViewClient\Settings"), Filename2)) Then
-            SettingTemp = GetReport.Readfile(SettingTemp, Filename2)
+            SettingTemp = SettingsFile.Readfile(SettingTemp, Filename2)
         End If
 
         UrlTxBx.Text = SettingTemp.RemoteServer
@@ -38,7 +38,7 @@ Public Class Config
         My.Forms.Main.Setting.ServerUN = UserTxBx.Text
         My.Forms.Main.Setting.ServerEnable = EnableCkBx.Checked
 
-        If File1.SaveXML(fullPath, My.Forms.Main.Setting, GetType(ServerParameters)) = False Then
+        If XmlFile.SaveXML(fullPath, My.Forms.Main.Setting, GetType(ServerParameters)) = False Then
             MessageBox.Show("Error Saving XML File")
         End If
         Hide()

@@ -241,16 +241,16 @@ Partial Public Class Main
             If SettingTemp.ServerUN <> "" And SettingTemp.ServerEnable = True Then
                 ' A missing client is created before the connection check.
                 If mqClient Is Nothing = True Then
-                    mmqt_start()
+                    mqtt_start()
                 End If
                 ' An existing but disconnected client gets another start attempt, so this button
                 ' also reconnects. If mqClient is still Nothing at this point, the check throws
                 ' and the Catch shows the message.
                 If mqClient.IsConnected = False Then
-                    mmqt_start()
+                    mqtt_start()
                 End If
                 ' The result is judged by IsConnected after the start attempts, not by whether
-                ' mmqt_start threw.
+                ' mqtt_start threw.
                 If mqClient.IsConnected = True Then
                     MessageBox.Show("Client is connected to server!")
                     Config.EnableCkBx.Checked = True

@@ -126,7 +126,7 @@ Partial Public Class Main
 
 
         If IO.File.Exists(DataSavePath) Then
-            SettingTemp = GetReport.Readfile(SettingTemp, Filename2)
+            SettingTemp = SettingsFile.Readfile(SettingTemp, Filename2)
             Setting = SettingTemp
 
 
@@ -139,7 +139,7 @@ Partial Public Class Main
         ControlCmBx.SelectedIndex = 0
 
         If SettingTemp.ServerEnable = True Then
-            mmqt_start()
+            mqtt_start()
         Else
             MessageBox.Show("Client is not enabled, please use the configuration menu form to enable!")
 
@@ -148,7 +148,7 @@ Partial Public Class Main
     End Sub
 
 
-    Sub mmqt_start()
+    Sub mqtt_start()
         Try
 
             Dim clientid As Integer = rnd.Next(10000, 100000)

@@ -171,11 +171,11 @@ Public Class App
                End Sub)
     End Sub
 
-    ''' <summary>Writes ClientSettings.XML with the program's own File1.SaveXML.</summary>
+    ''' <summary>Writes ClientSettings.XML with the program's own XmlFile.SaveXML.</summary>
     Public Shared Sub Configure(port As Integer, enable As Boolean, Optional user As String = "tester")
         Directory.CreateDirectory(AppFixture.SettingsFolder)
         Dim setting As New ServerParameters With {.RemoteServer = "127.0.0.1", .ServerPort = port, .ServerUN = user, .ServerPW = "pw", .ServerEnable = enable}
-        Assert.True(File1.SaveXML(Path.Combine(AppFixture.SettingsFolder, "ClientSettings.XML"), setting, GetType(ServerParameters)))
+        Assert.True(XmlFile.SaveXML(Path.Combine(AppFixture.SettingsFolder, "ClientSettings.XML"), setting, GetType(ServerParameters)))
     End Sub
 
     ''' <summary>Calls one of the form's event handlers, as its control would.</summary>

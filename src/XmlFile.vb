@@ -1,4 +1,4 @@
-Public Class File1
+Public Class XmlFile
 
     ''' <summary>
     ''' Any failure is shown in a message box and reported as False, so no exception reaches the

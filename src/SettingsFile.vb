@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Xml.Serialization
 
-Public Class GetReport
+Public Class SettingsFile
     ''' <summary>
     ''' Reads from ProcessViewClient\Settings under CommonApplicationData. A missing or unreadable
     ''' file returns the passed-in SettingTemp unchanged.
