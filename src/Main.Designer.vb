@@ -194,8 +194,8 @@ Partial Class Main
         CModeCmBx2 = New ComboBox()
         CModeCmBx1 = New ComboBox()
         CModeLbl4 = New Label()
+        CModeLbl2 = New Label()
         CModeLbl3 = New Label()
-        CModeLb2 = New Label()
         CModeLbl1 = New Label()
         MenuStrip1.SuspendLayout()
         ProfileGpBx.SuspendLayout()
@@ -2174,8 +2174,8 @@ Partial Class Main
         GroupBox1.Controls.Add(CModeCmBx2)
         GroupBox1.Controls.Add(CModeCmBx1)
         GroupBox1.Controls.Add(CModeLbl4)
+        GroupBox1.Controls.Add(CModeLbl2)
         GroupBox1.Controls.Add(CModeLbl3)
-        GroupBox1.Controls.Add(CModeLb2)
         GroupBox1.Controls.Add(CModeLbl1)
         GroupBox1.Location = New Point(16, 556)
         GroupBox1.Name = "GroupBox1"
@@ -2276,23 +2276,23 @@ Partial Class Main
         CModeLbl4.TabIndex = 18
         CModeLbl4.Text = "Current Control " & vbCrLf & "Mode PID 4:"
         ' 
+        ' CModeLbl2
+        ' 
+        CModeLbl2.AutoSize = True
+        CModeLbl2.Location = New Point(9, 123)
+        CModeLbl2.Name = "CModeLbl2"
+        CModeLbl2.Size = New Size(90, 30)
+        CModeLbl2.TabIndex = 16
+        CModeLbl2.Text = "Current Control" & vbCrLf & "Mode PID 2:"
+        ' 
         ' CModeLbl3
         ' 
         CModeLbl3.AutoSize = True
-        CModeLbl3.Location = New Point(9, 123)
+        CModeLbl3.Location = New Point(216, 38)
         CModeLbl3.Name = "CModeLbl3"
-        CModeLbl3.Size = New Size(90, 30)
-        CModeLbl3.TabIndex = 16
-        CModeLbl3.Text = "Current Control" & vbCrLf & "Mode PID 2:"
-        ' 
-        ' CModeLb2
-        ' 
-        CModeLb2.AutoSize = True
-        CModeLb2.Location = New Point(216, 38)
-        CModeLb2.Name = "CModeLb2"
-        CModeLb2.Size = New Size(93, 30)
-        CModeLb2.TabIndex = 14
-        CModeLb2.Text = "Current Control " & vbCrLf & "Mode PID 3:"
+        CModeLbl3.Size = New Size(93, 30)
+        CModeLbl3.TabIndex = 14
+        CModeLbl3.Text = "Current Control " & vbCrLf & "Mode PID 3:"
         ' 
         ' CModeLbl1
         ' 
@@ -2538,8 +2538,8 @@ Partial Class Main
     Friend WithEvents CoolLbl1 As Label
     Friend WithEvents GroupBox1 As GroupBox
     Friend WithEvents CModeLbl4 As Label
+    Friend WithEvents CModeLbl2 As Label
     Friend WithEvents CModeLbl3 As Label
-    Friend WithEvents CModeLb2 As Label
     Friend WithEvents CModeLbl1 As Label
     Friend WithEvents CModeCmBx4 As ComboBox
     Friend WithEvents CModeCmBx3 As ComboBox
