@@ -76,16 +76,17 @@ Public Class Ui
         Try
             For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
                 If box.GetType().Name = "MessageBoxForm" AndAlso box.Tag Is Nothing Then
+                    Dim reply As DialogResult = Answer
+                    box.BeginInvoke(New Action(Sub() box.DialogResult = reply))
                     box.Tag = "answered"
                     SyncLock Messages
                         Messages.Add(CStr(box.GetType().GetProperty("UIAMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                     End SyncLock
-                    Dim reply As DialogResult = Answer
-                    box.BeginInvoke(New Action(Sub() box.DialogResult = reply))
                 End If
             Next
         Catch ex As InvalidOperationException
-            ' The list of open forms changed while it was read; the next tick reads it again.
+            ' The list of open forms changed while it was read, or a box has no window yet to
+            ' answer through; the next tick tries again.
         End Try
     End Sub
 
